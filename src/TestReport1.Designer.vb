@@ -14,7 +14,7 @@ Class TestReport1
         Dim TableGroup1 As Telerik.Reporting.TableGroup = New Telerik.Reporting.TableGroup()
         Dim TableGroup2 As Telerik.Reporting.TableGroup = New Telerik.Reporting.TableGroup()
         Dim Detail As Telerik.Reporting.TableGroup = New Telerik.Reporting.TableGroup()
-        Dim Visible As Telerik.Reporting.TableGroup = New Telerik.Reporting.TableGroup()
+        Dim Group As Telerik.Reporting.TableGroup = New Telerik.Reporting.TableGroup()
         Me.TextBox1 = New Telerik.Reporting.TextBox()
         Me.TextBox2 = New Telerik.Reporting.TextBox()
         Me.csvDataSource1 = New Telerik.Reporting.CsvDataSource()
@@ -84,9 +84,9 @@ Class TestReport1
         Me.Table1.Name = "Table1"
         Detail.Groupings.Add(New Telerik.Reporting.Grouping(Nothing))
         Detail.Name = "Detail"
-        Visible.Name = "group"
+        Group.Name = "group"
         Me.Table1.RowGroups.Add(Detail)
-        Me.Table1.RowGroups.Add(Visible)
+        Me.Table1.RowGroups.Add(Group)
         Me.Table1.Size = New Telerik.Reporting.Drawing.SizeU(Telerik.Reporting.Drawing.Unit.Inch(3.8604166507720947R), Telerik.Reporting.Drawing.Unit.Inch(0.8583332300186157R))
         Me.Table1.StyleName = "Normal.TableNormal"
         '
