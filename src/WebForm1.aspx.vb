@@ -80,7 +80,7 @@ Public Class WebForm1
             ' The index suffix keeps every item name unique.
             headerTextBox.Name = "headerTextBox" + i.ToString()
             headerTextBox.Size = New Drawing.SizeU(Unit.Inch(2), Unit.Inch(0.5))
-            headerTextBox.Value = (dataTable.Columns(i)).ColumnName
+            headerTextBox.Value = dataTable.Columns(i).ColumnName
             colGroup.ReportItem = headerTextBox
 
             Dim detailRowTextBox As New Telerik.Reporting.TextBox()
@@ -88,7 +88,7 @@ Public Class WebForm1
             detailRowTextBox.Size = New Drawing.SizeU(Unit.Inch(2), Unit.Inch(0.5))
             ' Brackets keep the field reference valid when a column name is not a plain
             ' identifier.
-            detailRowTextBox.Value = "= Fields.[" + (dataTable.Columns(i)).ColumnName + "]"
+            detailRowTextBox.Value = "= Fields.[" + dataTable.Columns(i).ColumnName + "]"
             table.Body.SetCellContent(0, i, detailRowTextBox)
 
             table.Items.AddRange(New Telerik.Reporting.ReportItemBase() {headerTextBox, detailRowTextBox})
